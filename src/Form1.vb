@@ -18,8 +18,8 @@ Public Class Form1
         Else
             PictureBoxBorder.Left = (Me.ClientRectangle.Width - w) / 2
             PictureBoxBorder.Top = ToolStrip1.Height + MenuStrip1.Height + 5
-            PictureBoxBorder.BackColor = OutsideBorderColor
         End If
+        PictureBoxBorder.BackColor = OutsideBorderColor
 
 
         PictureBoxBorder.Width = w
@@ -221,7 +221,7 @@ Public Class Form1
 
         'buffer wants to be in UcImgCropBorder1.maxheightworth units...
 
-        buffer = New Bitmap(ImageWidth, ImageHeight, System.Drawing.Imaging.PixelFormat.Format64bppArgb)
+        buffer = New Bitmap(ImageWidth, ImageHeight, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
 
         xGraphic = Graphics.FromImage(buffer)
         xGraphic.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
@@ -462,7 +462,7 @@ PickFilename:
         SaveFileDialog1.Filter = "JPG/JPEG|*.jpg;*.jpeg|GIF|*.gif"
         SaveFileDialog1.FilterIndex = 1
         SaveFileDialog1.Title = "Save as. . ."
-        SaveFileDialog1.InitialDirectory = FolderFromFileName(OpenFileDialog1.FileName)
+        SaveFileDialog1.InitialDirectory = FolderFromFileName(OpenFilename)
         If SaveFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             If SaveFileDialog1.FileName.ToLower = OpenFilename.ToLower Then
                 If MsgBox("Are you sure you want to overwrite the original image? (original photograph will be lost)", MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, "Overwrite original image") = MsgBoxResult.No Then
@@ -502,7 +502,7 @@ PickFilename:
 
     Private Sub GoodQualityCaptions()
         Dim img As Bitmap
-        img = New Bitmap(PictureBoxCaption.Width, PictureBoxCaption.Height, System.Drawing.Imaging.PixelFormat.Format64bppArgb)
+        img = New Bitmap(PictureBoxCaption.Width, PictureBoxCaption.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
 
         Dim HiresRamp As Graphics
         HiresRamp = Graphics.FromImage(img)

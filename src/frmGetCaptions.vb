@@ -37,7 +37,7 @@ Public Class frmGetCaptions
 
         ' This 1x1 surface is used only to measure text. Both passes measure on it, so the drawn
         ' widths match the widths the bitmap was sized from.
-        Dim TempBmp As New Bitmap(1, 1, PixelFormat.Format64bppArgb)
+        Dim TempBmp As New Bitmap(1, 1, PixelFormat.Format32bppArgb)
         Dim TempImage As Graphics = Graphics.FromImage(TempBmp)
 
         ' Lines of only spaces count as blank. With every line blank, both images are cleared to
@@ -98,7 +98,7 @@ Public Class frmGetCaptions
         End If
 
         'Create a variable-sized bitmap
-        CaptionImage = New Bitmap(I, ImgHeight, PixelFormat.Format64bppArgb)
+        CaptionImage = New Bitmap(I, ImgHeight, PixelFormat.Format32bppArgb)
 
         'Write the text to the bitmap
         TempGraphics = Graphics.FromImage(CaptionImage)
@@ -132,7 +132,7 @@ Public Class frmGetCaptions
             SmlImgRatio = (Form1.HiResImage.Height / 2) / (Screen.PrimaryScreen.Bounds.Height / 2)
         End If
         If SmlImgRatio > 1.0 Then
-            CaptionImageSml = New Bitmap(CInt(CaptionImage.Width / SmlImgRatio), CInt(CaptionImage.Height / SmlImgRatio), PixelFormat.Format64bppArgb)
+            CaptionImageSml = New Bitmap(CInt(CaptionImage.Width / SmlImgRatio), CInt(CaptionImage.Height / SmlImgRatio), PixelFormat.Format32bppArgb)
             TempGraphics = Graphics.FromImage(CaptionImageSml)
             TempGraphics.InterpolationMode = InterpolationMode.HighQualityBicubic
             TempGraphics.TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
