@@ -4,7 +4,7 @@ Public Class SaveTests
     Public Sub SavingWritesTheFramedCaptionedCropAtFullResolution()
         Ui.Run(Sub()
                    Dim main = Ui.StartMain()
-                   Ui.OpenPhoto(main, Ui.MakePhoto("save.jpg", 2400, 1800))
+                   Ui.OpenPhoto(main, Ui.MakePhoto("save.jpg", 1600, 1200))
                    Ui.SetCaptions(main, "Saved at full size")
                    Dim jpeg = Ui.PathFor("saved.jpg")
                    Ui.Answer(Ui.PickFile(jpeg))
@@ -53,12 +53,17 @@ Public Class SaveTests
                    Dim before = File.ReadAllBytes(original)
                    Ui.OpenPhoto(main, original)
                    Dim copy = Ui.PathFor("copy.jpg")
-                   Ui.Answer(Ui.PickFile(original))
+                   Dim startFolder As String = Nothing
+                   Ui.Answer(Sub(dialog)
+                                 startFolder = main.SaveFileDialog1.InitialDirectory
+                                 Ui.PickFile(original)(dialog)
+                             End Sub)
                    Ui.Answer(Ui.Press("OK"))
                    Ui.Answer(Ui.Press("No"))
                    Ui.Answer(Ui.PickFile(copy))
                    main.SaveAsToolStripMenuItem.PerformClick()
 
+                   Assert.Equal(Path.GetDirectoryName(original), startFolder)
                    Assert.Equal(before, File.ReadAllBytes(original))
                    Assert.True(File.Exists(copy))
                End Sub)

@@ -1,7 +1,3 @@
-Imports System.Reflection
-Imports System.Runtime.ExceptionServices
-Imports System.Threading
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -12,8 +8,8 @@ Friend Module Ui
     <ThreadStatic> Private Answers As Queue(Of Action(Of Form))
     <ThreadStatic> Private Answering As List(Of Form)
     <ThreadStatic> Private AnswerFailure As Exception
+    <ThreadStatic> Private Folder As DirectoryInfo
     ReadOnly PhotoColor As Color = Color.FromArgb(40, 90, 160)
-    ReadOnly Folder As DirectoryInfo = Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "PhotoCaptions.Tests." & Guid.NewGuid().ToString("N")))
 
     Sub Run(ByVal body As Action)
         Dim failure As Exception = Nothing
@@ -21,6 +17,7 @@ Friend Module Ui
             Sub()
                 Answers = New Queue(Of Action(Of Form))
                 Answering = New List(Of Form)
+                Folder = Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "PhotoCaptions.Tests." & Guid.NewGuid().ToString("N")))
                 Try
                     body()
                     If AnswerFailure IsNot Nothing Then ExceptionDispatchInfo.Capture(AnswerFailure).Throw()
@@ -31,6 +28,7 @@ Friend Module Ui
                     For Each open As Form In Application.OpenForms.Cast(Of Form)().ToArray()
                         open.Dispose()
                     Next
+                    Folder.Delete(True)
                 End Try
             End Sub)
         uiThread.SetApartmentState(ApartmentState.STA)
@@ -89,32 +87,30 @@ Friend Module Ui
     End Sub
 
     ''' <summary>
-    ''' Queues what the user does in the next modal dialog to open.
+    ''' Queues what the user does in the next modal dialog to open. Each answer has a timer of its
+    ''' own, made here rather than in another timer's tick, so that an answer can be given inside
+    ''' a dialog that an earlier answer opened.
     ''' </summary>
     Sub Answer(ByVal act As Action(Of Form))
         Answers.Enqueue(act)
-        If Answers.Count = 1 Then WaitForDialog()
-    End Sub
-
-    Private Sub WaitForDialog()
         Dim poll As New System.Windows.Forms.Timer With {.Interval = 50}
         Dim seen As Form = Nothing
         AddHandler poll.Tick,
             Sub()
+                If Answers.Peek() IsNot act Then Return
                 Dim dialog = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal AndAlso f.Visible AndAlso Not Answering.Contains(f))
                 ' A dialog is answered once it has been up for a whole tick, so that it has settled.
                 If dialog Is Nothing OrElse dialog IsNot seen Then
                     seen = dialog
                     Return
                 End If
-                poll.Dispose()
-                Dim act = Answers.Dequeue()
-                If Answers.Count > 0 Then WaitForDialog()
-                ' An answered dialog is passed over until it has closed.
+                poll.Stop()
+                Answers.Dequeue()
+                ' An answered dialog is passed over until it has closed: it was shown when answered,
+                ' so the next change of its visibility is its closing.
                 Answering.Add(dialog)
                 Dim closed As EventHandler = Nothing
                 closed = Sub()
-                             If dialog.Visible Then Return
                              Answering.Remove(dialog)
                              RemoveHandler dialog.VisibleChanged, closed
                          End Sub
@@ -159,10 +155,17 @@ Friend Module Ui
     End Function
 
     ''' <summary>
-    ''' Types the full path into the file dialog's name box and accepts it.
+    ''' Types the full path into the file dialog's name box and accepts it, once the dialog has had
+    ''' time to draw its thumbnails: Mono's file dialog deadlocks when it is accepted while it is
+    ''' still making them.
     ''' </summary>
     Function PickFile(ByVal path As String) As Action(Of Form)
         Return Sub(dialog)
+                   Dim settle = Stopwatch.StartNew()
+                   While settle.ElapsedMilliseconds < 500
+                       Application.DoEvents()
+                       Thread.Sleep(10)
+                   End While
                    Find(Of ComboBox)(dialog, Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
                    Click(CType(dialog.AcceptButton, Button))
                End Sub
