@@ -43,8 +43,9 @@ Public Class ucImgCropBorder
     Public Sub SetSizes()
         UcImageCrop1.SetBounds(PhotographBorderWidth, PhotographBorderWidth, Me.Width - PhotographBorderWidth * 2, Me.Height - PhotographBorderWidth * 2)
 
+        ' With no photo, or a minimized window, there is nothing to scale.
         Dim img As Image = UcImageCrop1.PictureBox1.Image
-        If img Is Nothing Then
+        If img Is Nothing OrElse UcImageCrop1.ClientSize.Width < 1 OrElse UcImageCrop1.ClientSize.Height < 1 Then
             Exit Sub
         End If
 
@@ -52,8 +53,8 @@ Public Class ucImgCropBorder
         Ratio = Math.Min(img.Width / UcImageCrop1.ClientSize.Width, img.Height / UcImageCrop1.ClientSize.Height)
         UcImageCrop1.PictureBox1.Size = New Size(CInt(Math.Ceiling(img.Width / Ratio)), CInt(Math.Ceiling(img.Height / Ratio)))
 
-        Dim Scale As Double = UcImageCrop1.PictureBox1.Width / OldWidth
-        UcImageCrop1.MovePicture(CInt(UcImageCrop1.PictureBox1.Left * Scale), CInt(UcImageCrop1.PictureBox1.Top * Scale))
+        Dim Growth As Double = UcImageCrop1.PictureBox1.Width / OldWidth
+        UcImageCrop1.MovePicture(CInt(UcImageCrop1.PictureBox1.Left * Growth), CInt(UcImageCrop1.PictureBox1.Top * Growth))
     End Sub
 
     Private Sub UcImageCrop1_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles UcImageCrop1.MouseUp
