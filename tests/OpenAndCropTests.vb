@@ -16,14 +16,13 @@ Public Class OpenAndCropTests
                    Dim main = Ui.StartMain()
                    Dim crop = main.UcImgCropBorder1.UcImageCrop1
                    For Each photo In {Ui.MakePhoto("open.jpg", 1200, 900), Ui.MakePhoto("open.gif", 400, 300)}
-                       If photo.EndsWith(".jpg") Then
-                           Ui.OpenPhoto(main, photo)
-                       Else
-                           Ui.Answer(Ui.PickFile(photo))
-                           main.OpenImageToolStripMenuItem.PerformClick()
-                       End If
+                       Dim opener As ToolStripItem = If(photo.EndsWith(".jpg"), CType(main.TSopenPhoto, ToolStripItem), main.OpenImageToolStripMenuItem)
+                       Ui.Answer(Ui.PickFile(photo))
+                       opener.PerformClick()
 
-                       Assert.Equal(New Size(If(photo.EndsWith(".jpg"), 1200, 400), If(photo.EndsWith(".jpg"), 900, 300)), main.HiResImage.Size)
+                       Using original = Image.FromFile(photo)
+                           Assert.Equal(original.Size, main.HiResImage.Size)
+                       End Using
                        Assert.True(RedPixels(main.HiResImage) > 0, "no watermark")
                        Assert.InRange(main.PictureBoxBorder.Width / main.PictureBoxBorder.Height, 1.49, 1.51)
                        Assert.InRange(crop.PictureBox1.Width / crop.PictureBox1.Height, 1.32, 1.35)

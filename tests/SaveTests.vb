@@ -32,7 +32,7 @@ Public Class SaveTests
                              End Sub)
                    main.ToolStripButtonOptions.PerformClick()
                    main.SaveToolStripMenuItem.PerformClick()
-                   Assert.True(New FileInfo(jpeg).Length < highQuality, "a lower quality did not give a smaller file")
+                   Assert.True(New FileInfo(jpeg).Length < highQuality * 0.75, "a quality of 10 did not give a clearly smaller file")
 
                    Dim gif = Path.ChangeExtension(jpeg, ".gif")
                    Ui.Answer(Ui.PickFile(gif))
