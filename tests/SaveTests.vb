@@ -13,9 +13,11 @@ Public Class SaveTests
                    Dim border = main.UcImgCropBorder1
                    Dim scale = border.Ratio * main.HiResImage.Width / border.UcImageCrop1.PictureBox1.Image.Width
                    Dim photoHeight = border.UcImageCrop1.ClientSize.Height * scale
+                   Dim width = (border.UcImageCrop1.ClientSize.Width + 2 * 2 + 2 * 10) * scale
+                   Dim height = (border.MaxHeight + 2 * 10) * scale
                    Using saved As New Bitmap(jpeg)
-                       Assert.InRange(saved.Width, (border.UcImageCrop1.ClientSize.Width + 2 * 2 + 2 * 10) * scale - 2, (border.UcImageCrop1.ClientSize.Width + 2 * 2 + 2 * 10) * scale + 2)
-                       Assert.InRange(saved.Height, (border.MaxHeight + 2 * 10) * scale - 2, (border.MaxHeight + 2 * 10) * scale + 2)
+                       Assert.InRange(saved.Width, width - 2, width + 2)
+                       Assert.InRange(saved.Height, height - 2, height + 2)
                        Assert.True(saved.GetPixel(2, 2).GetBrightness() > 0.95, "the corner is not the white outer border")
                        Dim band = Enumerable.Range(CInt((10 + 2 * 2) * scale + photoHeight) + 2, CInt((border.MaxHeight - border.Height) * scale) - 4)
                        Assert.True(band.Any(Function(y) Enumerable.Range(0, saved.Width).Any(Function(x) saved.GetPixel(x, y).GetBrightness() < 0.3)), "no caption under the photo")

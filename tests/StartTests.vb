@@ -9,8 +9,8 @@ Public Class StartTests
                                  Ui.Press("OK")(dialog)
                              End Sub)
                    Dim app = MyProject.Application
-                   app.GetType().GetMethod("OnCreateMainForm", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(app, Nothing)
-                   Dim main = CType(app.GetType().GetProperty("MainForm", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(app), Form)
+                   app.GetType().GetMethod("OnCreateMainForm", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(app, Nothing)
+                   Dim main = CType(app.GetType().GetProperty("MainForm", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(app), Form)
                    main.Show()
 
                    Assert.Same(MyProject.Forms.frmAbout, shown)
