@@ -271,6 +271,7 @@ Public Class Form1
 
 
         xGraphic.FillRectangle(xBrush, CInt(OutsideBorderWidth * HiResPhotoRatio), CInt(OutsideBorderWidth * HiResPhotoRatio), ImageWidth - CInt(2 * OutsideBorderWidth * HiResPhotoRatio), photoheight + CInt(2 * PhotographBorderWidth * HiResPhotoRatio))
+        xBrush.Dispose()
 
 
         ToolStripProgressBar1.Value = 50
@@ -318,6 +319,8 @@ Public Class Form1
         ElseIf strRight(FileName.ToLower, 4) = ".gif" Then
             buffer.Save(FileName, System.Drawing.Imaging.ImageFormat.Gif)
 
+        Else
+            GoTo ErrorHandler
         End If
 
         xGraphic.Dispose()
@@ -347,6 +350,9 @@ ErrorHandler:
         ToolStripStatusLabel1.Text = ""
         ToolStripProgressBar1.Visible = False
         IsBeingSaved = False
+        If Not xBrush Is Nothing Then xBrush.Dispose()
+        If Not xGraphic Is Nothing Then xGraphic.Dispose()
+        If Not buffer Is Nothing Then buffer.Dispose()
         Me.Cursor = Cursors.Default
         UcImgCropBorder1.Cursor = Cursors.Default
 
@@ -387,7 +393,9 @@ ErrorHandler:
                 Application.DoEvents()
 
 
+                Dim PreviousImage As Bitmap = HiResImage
                 HiResImage = ImageFromFile(Me.OpenFileDialog1.FileName)
+                If Not PreviousImage Is Nothing Then PreviousImage.Dispose()
 
                 Dim s As String
                 s = GetSetting("Photo Captions", "rg", "cd", "")
@@ -533,6 +541,7 @@ PickFilename:
             HiresRamp.Dispose()
 
 
+            If Not PictureBoxCaptionGood.Image Is Nothing Then PictureBoxCaptionGood.Image.Dispose()
             PictureBoxCaptionGood.Image = img
             PictureBoxCaptionGood.Visible = True
             PictureBoxCaption.Visible = False
@@ -541,7 +550,11 @@ PickFilename:
             'instead of doing it on the full size image and then creating a thumnail of it?
 
 
+        Else
+            HiresRamp.Dispose()
+            img.Dispose()
         End If
+        imageAttributes.Dispose()
     End Sub
 
     Private Sub PoorQualityCaptions()

@@ -53,6 +53,8 @@ Public Class frmGetCaptions
                 CaptionImageSml = Nothing
             End If
 
+            TempImage.Dispose()
+            TempBmp.Dispose()
             Exit Sub
         End If
 
@@ -85,6 +87,7 @@ Public Class frmGetCaptions
                     End If
 
                     ImgHeight = CInt(ImgHeight + TempSize.Height)
+                    TempFont.Dispose()
                 End If
             Next X
 
@@ -98,6 +101,8 @@ Public Class frmGetCaptions
         End If
 
         'Create a variable-sized bitmap
+        If CaptionImageSml IsNot Nothing AndAlso CaptionImageSml IsNot CaptionImage Then CaptionImageSml.Dispose()
+        If CaptionImage IsNot Nothing Then CaptionImage.Dispose()
         CaptionImage = New Bitmap(I, ImgHeight, PixelFormat.Format32bppArgb)
 
         'Write the text to the bitmap
@@ -121,8 +126,13 @@ Public Class frmGetCaptions
                 PosX = CInt(TextWidth / 2)
                 TempGraphics.DrawString(CaptionTextBox(X).Text.Trim(), TempFont, TempBrush, PosX, PosY)
                 PosY = CInt(PosY + TempSize.Height)
+                TempFont.Dispose()
             End If
         Next X
+        TempBrush.Dispose()
+        TempGraphics.Dispose()
+        TempImage.Dispose()
+        TempBmp.Dispose()
 
         ' The scale is the smaller of photo width / screen width and photo height / screen height
         ' (the halves cancel). For example, a 4000x3000 photo on a 1920x1080 screen gives
@@ -142,6 +152,7 @@ Public Class frmGetCaptions
 
             CapSolidRect = New Rectangle(0, 0, CaptionImageSml.Width, CaptionImageSml.Height)
             TempGraphics.DrawImage(CaptionImage, CapSolidRect, 0, 0, CaptionImage.Width, CaptionImage.Height, GraphicsUnit.Pixel)
+            TempGraphics.Dispose()
         Else
             ' Both fields then refer to the same bitmap, so disposing one disposes the other.
             CaptionImageSml = CaptionImage

@@ -7,10 +7,10 @@ Public Class frmSettings
     Sub RefreshAspect()
 
         ' Height never goes below 1, so this never divides by zero. The range check uses the
-        ' rounded value, so 1249/5000 (0.2498) shows as 0.25 and is accepted.
-        Dim AspectRatio As Double = System.Math.Round(NumericUpDownAspectWidth.Value / NumericUpDownAspectHeight.Value, 3)
+        ' unrounded value that OK saves, so 1249/5000 (0.2498) shows as 0.25 and is refused.
+        Dim AspectRatio As Double = NumericUpDownAspectWidth.Value / NumericUpDownAspectHeight.Value
 
-        LabelAspectRatio.Text = AspectRatio
+        LabelAspectRatio.Text = System.Math.Round(AspectRatio, 3)
 
         LabelAspectFract.Text = "(" & NumericUpDownAspectWidth.Value & "/" & NumericUpDownAspectHeight.Value & ")"
         ' OK stays disabled while the ratio is out of range, so cmdOK_Click only runs with an
@@ -38,7 +38,7 @@ Public Class frmSettings
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
         WidthRatioWidth = NumericUpDownAspectWidth.Value
         WidthRatioHeight = NumericUpDownAspectHeight.Value
-        ' This is not rounded, unlike the shown value, so 1249/5000 saves 0.2498.
+        ' This is not rounded, unlike the shown value; RefreshAspect checks this same value.
         WidthRatio = NumericUpDownAspectWidth.Value / NumericUpDownAspectHeight.Value
         OutsideBorderWidth = NumericUpDownOuterBorderWidth.Value
         OutsideBorderColor = UcColorPickerOuterBorder.GetColor

@@ -27,9 +27,10 @@ Public Class ucImgCropBorder
     End Sub
 
     ''' <summary>
-    ''' Shows the screen-sized copy of the photo, centred in the crop.
+    ''' Shows the screen-sized copy of the photo, centred in the crop, releasing the previous one.
     ''' </summary>
     Public Sub SetImage(ByVal img As Bitmap)
+        If UcImageCrop1.PictureBox1.Image IsNot Nothing Then UcImageCrop1.PictureBox1.Image.Dispose()
         UcImageCrop1.PictureBox1.Image = img
         SetSizes()
         UcImageCrop1.MovePicture((UcImageCrop1.ClientSize.Width - UcImageCrop1.PictureBox1.Width) \ 2, (UcImageCrop1.ClientSize.Height - UcImageCrop1.PictureBox1.Height) \ 2)
