@@ -31,7 +31,6 @@ Public Class frmGetCaptions
     Public Sub TextToImage()
         Dim TempGraphics As Graphics, TempBrush As Brush, TempFont As Font, TempSize As SizeF
         Dim NewFontHeight As Integer
-        Dim SizeFailed As Boolean
         Dim ImgHeight As Integer
         Dim I As Integer
 
@@ -68,7 +67,7 @@ Public Class frmGetCaptions
 
         'Loop through and find max font size that will fit in the picture
         I = 0
-        ImgHeight = CInt(0)
+        ImgHeight = 0
         NewFontHeight = 0
 
         ' Tries sizes from smallest upward. It stops once the widest line reaches the photo width,
@@ -77,7 +76,7 @@ Public Class frmGetCaptions
             ' Width and height are rebuilt from zero on each pass, so they describe only the size
             ' just measured.
             I = 0
-            ImgHeight = CInt(0)
+            ImgHeight = 0
             For X As Integer = 1 To 5
                 If CaptionTextBox(X).Text.Trim <> "" Then
                     TempFont = New Font(ComboBoxFont.Text, FontSize(NewFontHeight), GetFontStyle(BoldCheckBox(X).Checked, ItalicCheckBox(X).Checked, UnderlineCheckBox(X).Checked))
@@ -113,7 +112,7 @@ Public Class frmGetCaptions
 
         ' FontColor is set in cmdOK_Click before this runs.
         TempBrush = New SolidBrush(FontColor)
-        Dim PosX As Integer, PosY As Integer, TextWidth As Single
+        Dim PosX As Integer, PosY As Integer
         PosX = 0
         PosY = 0
         ' Skips blank lines and trims text exactly as the measuring loop does, so PosY ends at the
@@ -122,8 +121,7 @@ Public Class frmGetCaptions
             If Trim(CaptionTextBox(X).Text) <> "" Then
                 TempFont = New Font(ComboBoxFont.Text, FontSize(NewFontHeight), GetFontStyle(BoldCheckBox(X).Checked, ItalicCheckBox(X).Checked, UnderlineCheckBox(X).Checked))
                 TempSize = TempImage.MeasureString(CaptionTextBox(X).Text.Trim(), TempFont)
-                TextWidth = CSng(I - TempSize.Width)
-                PosX = CInt(TextWidth / 2)
+                PosX = CInt((I - TempSize.Width) / 2)
                 TempGraphics.DrawString(CaptionTextBox(X).Text.Trim(), TempFont, TempBrush, PosX, PosY)
                 PosY = CInt(PosY + TempSize.Height)
                 TempFont.Dispose()
@@ -218,18 +216,15 @@ Public Class frmGetCaptions
     ''' for them. The text boxes then preview each line at 10 points.
     ''' </summary>
     Private Sub ComboBoxFont_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFont.SelectedIndexChanged
-        Dim BoldFlag, ItalicFlag, UnderlineFlag As Boolean, TechFont As FontFamily
-        Dim FontStylesAvail As New FontStyle
+        Dim TechFont As FontFamily
         TechFont = New FontFamily(ComboBoxFont.Text)
         If TechFont.IsStyleAvailable(FontStyle.Bold) Then
-            BoldFlag = True
             CheckBoxBold1.Enabled = True
             CheckBoxBold2.Enabled = True
             CheckBoxBold3.Enabled = True
             CheckBoxBold4.Enabled = True
             CheckBoxBold5.Enabled = True
         Else
-            BoldFlag = False
             CheckBoxBold1.Checked = False
             CheckBoxBold2.Checked = False
             CheckBoxBold3.Checked = False
@@ -243,14 +238,12 @@ Public Class frmGetCaptions
         End If
 
         If TechFont.IsStyleAvailable(FontStyle.Italic) Then
-            ItalicFlag = True
             CheckBoxItalic1.Enabled = True
             CheckBoxItalic2.Enabled = True
             CheckBoxItalic3.Enabled = True
             CheckBoxItalic4.Enabled = True
             CheckBoxItalic5.Enabled = True
         Else
-            ItalicFlag = False
             CheckBoxItalic1.Checked = False
             CheckBoxItalic2.Checked = False
             CheckBoxItalic3.Checked = False
@@ -264,14 +257,12 @@ Public Class frmGetCaptions
         End If
 
         If TechFont.IsStyleAvailable(FontStyle.Underline) Then
-            UnderlineFlag = True
             CheckBoxUnderline1.Enabled = True
             CheckBoxUnderline2.Enabled = True
             CheckBoxUnderline3.Enabled = True
             CheckBoxUnderline4.Enabled = True
             CheckBoxUnderline5.Enabled = True
         Else
-            UnderlineFlag = False
             CheckBoxUnderline1.Checked = False
             CheckBoxUnderline2.Checked = False
             CheckBoxUnderline3.Checked = False
