@@ -30,14 +30,14 @@ Public Class frmGetCaptions
     ''' </summary>
     Public Sub TextToImage()
         Dim TempGraphics As Graphics, TempBrush As Brush, TempFont As Font, TempSize As SizeF
-        Dim NewFontHeight As Integer
+        Dim FontSizeIndex As Integer
         Dim ImgHeight As Integer
-        Dim I As Integer
+        Dim ImgWidth As Integer
 
         ' This 1x1 surface is used only to measure text. Both passes measure on it, so the drawn
         ' widths match the widths the bitmap was sized from.
         Dim TempBmp As New Bitmap(1, 1, PixelFormat.Format32bppArgb)
-        Dim TempImage As Graphics = Graphics.FromImage(TempBmp)
+        Dim MeasureGraphics As Graphics = Graphics.FromImage(TempBmp)
 
         ' Lines of only spaces count as blank. With every line blank, both images are cleared to
         ' Nothing and nothing is drawn, so callers must allow for Nothing.
@@ -52,37 +52,37 @@ Public Class frmGetCaptions
                 CaptionImageSml = Nothing
             End If
 
-            TempImage.Dispose()
+            MeasureGraphics.Dispose()
             TempBmp.Dispose()
             Exit Sub
         End If
 
         ' MeasureString depends on the rendering hint, so this must match the hint used when
         ' drawing or the measured sizes will not fit the drawn text.
-        TempImage.TextRenderingHint = TextRenderingHint.AntiAlias
-        TempImage.SmoothingMode = SmoothingMode.AntiAlias
+        MeasureGraphics.TextRenderingHint = TextRenderingHint.AntiAlias
+        MeasureGraphics.SmoothingMode = SmoothingMode.AntiAlias
 
         'setup font sizes
         SetupFontSizes()
 
         'Loop through and find max font size that will fit in the picture
-        I = 0
+        ImgWidth = 0
         ImgHeight = 0
-        NewFontHeight = 0
+        FontSizeIndex = 0
 
         ' Tries sizes from smallest upward. It stops once the widest line reaches the photo width,
         ' once the total height reaches half the photo height, or after all sixteen sizes.
-        Do While I < Form1.HiResImage.Width And ImgHeight < (Form1.HiResImage.Height / 2) And NewFontHeight <= 15
+        Do While ImgWidth < Form1.HiResImage.Width And ImgHeight < (Form1.HiResImage.Height / 2) And FontSizeIndex <= 15
             ' Width and height are rebuilt from zero on each pass, so they describe only the size
             ' just measured.
-            I = 0
+            ImgWidth = 0
             ImgHeight = 0
             For X As Integer = 1 To 5
                 If CaptionTextBox(X).Text.Trim <> "" Then
-                    TempFont = New Font(ComboBoxFont.Text, FontSize(NewFontHeight), GetFontStyle(BoldCheckBox(X).Checked, ItalicCheckBox(X).Checked, UnderlineCheckBox(X).Checked))
-                    TempSize = TempImage.MeasureString(CaptionTextBox(X).Text.Trim, TempFont)
-                    If TempSize.Width > I Then
-                        I = CInt(TempSize.Width)
+                    TempFont = New Font(ComboBoxFont.Text, FontSize(FontSizeIndex), GetFontStyle(BoldCheckBox(X).Checked, ItalicCheckBox(X).Checked, UnderlineCheckBox(X).Checked))
+                    TempSize = MeasureGraphics.MeasureString(CaptionTextBox(X).Text.Trim, TempFont)
+                    If TempSize.Width > ImgWidth Then
+                        ImgWidth = CInt(TempSize.Width)
                     End If
 
                     ImgHeight = CInt(ImgHeight + TempSize.Height)
@@ -90,19 +90,19 @@ Public Class frmGetCaptions
                 End If
             Next X
 
-            NewFontHeight += 1
+            FontSizeIndex += 1
         Loop
 
         ' Undoes the increment after the last measured pass. Drawing then uses the same size the
         ' bitmap dimensions were taken from.
-        If NewFontHeight <> 0 Then
-            NewFontHeight -= 1
+        If FontSizeIndex <> 0 Then
+            FontSizeIndex -= 1
         End If
 
         'Create a variable-sized bitmap
         If CaptionImageSml IsNot Nothing AndAlso CaptionImageSml IsNot CaptionImage Then CaptionImageSml.Dispose()
         If CaptionImage IsNot Nothing Then CaptionImage.Dispose()
-        CaptionImage = New Bitmap(I, ImgHeight, PixelFormat.Format32bppArgb)
+        CaptionImage = New Bitmap(ImgWidth, ImgHeight, PixelFormat.Format32bppArgb)
 
         'Write the text to the bitmap
         TempGraphics = Graphics.FromImage(CaptionImage)
@@ -119,9 +119,9 @@ Public Class frmGetCaptions
         ' same total as ImgHeight.
         For X As Integer = 1 To 5
             If Trim(CaptionTextBox(X).Text) <> "" Then
-                TempFont = New Font(ComboBoxFont.Text, FontSize(NewFontHeight), GetFontStyle(BoldCheckBox(X).Checked, ItalicCheckBox(X).Checked, UnderlineCheckBox(X).Checked))
-                TempSize = TempImage.MeasureString(CaptionTextBox(X).Text.Trim(), TempFont)
-                PosX = CInt((I - TempSize.Width) / 2)
+                TempFont = New Font(ComboBoxFont.Text, FontSize(FontSizeIndex), GetFontStyle(BoldCheckBox(X).Checked, ItalicCheckBox(X).Checked, UnderlineCheckBox(X).Checked))
+                TempSize = MeasureGraphics.MeasureString(CaptionTextBox(X).Text.Trim(), TempFont)
+                PosX = CInt((ImgWidth - TempSize.Width) / 2)
                 TempGraphics.DrawString(CaptionTextBox(X).Text.Trim(), TempFont, TempBrush, PosX, PosY)
                 PosY = CInt(PosY + TempSize.Height)
                 TempFont.Dispose()
@@ -129,7 +129,7 @@ Public Class frmGetCaptions
         Next X
         TempBrush.Dispose()
         TempGraphics.Dispose()
-        TempImage.Dispose()
+        MeasureGraphics.Dispose()
         TempBmp.Dispose()
 
         ' The scale is the smaller of photo width / screen width and photo height / screen height
@@ -216,9 +216,9 @@ Public Class frmGetCaptions
     ''' for them. The text boxes then preview each line at 10 points.
     ''' </summary>
     Private Sub ComboBoxFont_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxFont.SelectedIndexChanged
-        Dim TechFont As FontFamily
-        TechFont = New FontFamily(ComboBoxFont.Text)
-        If TechFont.IsStyleAvailable(FontStyle.Bold) Then
+        Dim ChosenFamily As FontFamily
+        ChosenFamily = New FontFamily(ComboBoxFont.Text)
+        If ChosenFamily.IsStyleAvailable(FontStyle.Bold) Then
             CheckBoxBold1.Enabled = True
             CheckBoxBold2.Enabled = True
             CheckBoxBold3.Enabled = True
@@ -237,7 +237,7 @@ Public Class frmGetCaptions
             CheckBoxBold5.Enabled = False
         End If
 
-        If TechFont.IsStyleAvailable(FontStyle.Italic) Then
+        If ChosenFamily.IsStyleAvailable(FontStyle.Italic) Then
             CheckBoxItalic1.Enabled = True
             CheckBoxItalic2.Enabled = True
             CheckBoxItalic3.Enabled = True
@@ -256,7 +256,7 @@ Public Class frmGetCaptions
             CheckBoxItalic5.Enabled = False
         End If
 
-        If TechFont.IsStyleAvailable(FontStyle.Underline) Then
+        If ChosenFamily.IsStyleAvailable(FontStyle.Underline) Then
             CheckBoxUnderline1.Enabled = True
             CheckBoxUnderline2.Enabled = True
             CheckBoxUnderline3.Enabled = True
@@ -287,17 +287,17 @@ Public Class frmGetCaptions
     ''' Regular.
     ''' </summary>
     Private Function GetFontStyle(ByVal wantBold As Boolean, ByVal wantItalic As Boolean, ByVal wantUnderline As Boolean) As FontStyle
-        Dim FontStyle As FontStyle = FontStyle.Regular
+        Dim Style As FontStyle = FontStyle.Regular
         If wantBold = True Then
-            FontStyle = FontStyle Or System.Drawing.FontStyle.Bold
+            Style = Style Or FontStyle.Bold
         End If
         If wantItalic = True Then
-            FontStyle = FontStyle Or System.Drawing.FontStyle.Italic
+            Style = Style Or FontStyle.Italic
         End If
         If wantUnderline = True Then
-            FontStyle = FontStyle Or System.Drawing.FontStyle.Underline
+            Style = Style Or FontStyle.Underline
         End If
-        Return FontStyle
+        Return Style
     End Function
 
     Private Sub CheckBoxBold1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxBold1.CheckedChanged
