@@ -212,11 +212,8 @@ Public Class Form1
         photoheight = Me.UcImgCropBorder1.UcImageCrop1.ClientRectangle.Height * HiResPhotoRatio
 
 
-        Dim fullImageSize As Integer
-        fullImageSize = photoWidth + (PhotographBorderWidth * 2 * HiResPhotoRatio) + (OutsideBorderWidth * 2 * HiResPhotoRatio)
-
         Dim ImageWidth, ImageHeight As Integer
-        ImageWidth = fullImageSize
+        ImageWidth = photoWidth + (PhotographBorderWidth * 2 * HiResPhotoRatio) + (OutsideBorderWidth * 2 * HiResPhotoRatio)
         ImageHeight = (UcImgCropBorder1.MaxHeight * HiResPhotoRatio) + (OutsideBorderWidth * 2 * HiResPhotoRatio)
 
         'buffer wants to be in UcImgCropBorder1.maxheightworth units...
@@ -405,7 +402,7 @@ ErrorHandler:
 
 
                 Dim destRect As Rectangle
-                Dim HiresRamp As Graphics
+                Dim ImgGraphics As Graphics
                 Dim img As Bitmap
                 Dim destHeight, destWidth As Integer
 
@@ -417,16 +414,16 @@ ErrorHandler:
                 End If
 
                 img = New Bitmap(destWidth, destHeight, System.Drawing.Imaging.PixelFormat.Format24bppRgb)
-                HiresRamp = Graphics.FromImage(img)
-                HiresRamp.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+                ImgGraphics = Graphics.FromImage(img)
+                ImgGraphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
 
 
                 Dim srcRect As Rectangle
                 srcRect = New Rectangle(0, 0, HiResImage.Width, HiResImage.Height)
                 destRect = New Rectangle(0, 0, destWidth, destHeight)
 
-                HiresRamp.DrawImage(HiResImage, destRect, srcRect, GraphicsUnit.Pixel)
-                HiresRamp.Dispose()
+                ImgGraphics.DrawImage(HiResImage, destRect, srcRect, GraphicsUnit.Pixel)
+                ImgGraphics.Dispose()
 
                 Me.HiResImg2ScreenImgRatio = HiResImage.Width / img.Width
 
@@ -512,16 +509,14 @@ PickFilename:
         Dim img As Bitmap
         img = New Bitmap(PictureBoxCaption.Width, PictureBoxCaption.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
 
-        Dim HiresRamp As Graphics
-        HiresRamp = Graphics.FromImage(img)
-        Dim imageAttributes As System.Drawing.Imaging.ImageAttributes
-        imageAttributes = New System.Drawing.Imaging.ImageAttributes()
+        Dim ImgGraphics As Graphics
+        ImgGraphics = Graphics.FromImage(img)
 
         If Not frmGetCaptions.CaptionImageSml Is Nothing Then
 
 
-            HiresRamp.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
-            HiresRamp.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+            ImgGraphics.InterpolationMode = Drawing2D.InterpolationMode.HighQualityBicubic
+            ImgGraphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
 
 
             PictureBoxCaptionGood.Width = PictureBoxCaption.Width
@@ -534,11 +529,11 @@ PickFilename:
             Dim rect As Rectangle
             rect = New Rectangle(0, 0, img.Width, img.Height)
 
-            HiresRamp.DrawImage(frmGetCaptions.CaptionImageSml, rect, 0, 0, frmGetCaptions.CaptionImageSml.Width, frmGetCaptions.CaptionImageSml.Height, GraphicsUnit.Pixel)
+            ImgGraphics.DrawImage(frmGetCaptions.CaptionImageSml, rect, 0, 0, frmGetCaptions.CaptionImageSml.Width, frmGetCaptions.CaptionImageSml.Height, GraphicsUnit.Pixel)
 
-            HiresRamp.InterpolationMode = Drawing2D.InterpolationMode.Low
-            HiresRamp.SmoothingMode = Drawing2D.SmoothingMode.None
-            HiresRamp.Dispose()
+            ImgGraphics.InterpolationMode = Drawing2D.InterpolationMode.Low
+            ImgGraphics.SmoothingMode = Drawing2D.SmoothingMode.None
+            ImgGraphics.Dispose()
 
 
             If Not PictureBoxCaptionGood.Image Is Nothing Then PictureBoxCaptionGood.Image.Dispose()
@@ -551,10 +546,9 @@ PickFilename:
 
 
         Else
-            HiresRamp.Dispose()
+            ImgGraphics.Dispose()
             img.Dispose()
         End If
-        imageAttributes.Dispose()
     End Sub
 
     Private Sub PoorQualityCaptions()
@@ -586,7 +580,7 @@ PickFilename:
 
     End Sub
 
-    Private Sub ToolStripButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonOptions.Click
+    Private Sub ToolStripButtonOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonOptions.Click
         Me.ChangeSettings()
     End Sub
 
